@@ -1,0 +1,5 @@
+''' <summary>
+''' Declares no members, so it holds no state and no behaviour.
+''' </summary>
+Public Class SettingClass
+End Class
