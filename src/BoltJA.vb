@@ -28,7 +28,7 @@ Public Class BoltJA
         setParameter()
         nejiNagasaIndex = 0
         setSize("M3")
-        六角向き = Common.Enum六角向き.向き１
+        六角向き = Enum六角向き.向き１
     End Sub
     ''' <summary>
     ''' Unlike the parameterless constructor, this one does not call setSize, so the head dimensions
@@ -40,7 +40,7 @@ Public Class BoltJA
         setFullThreadLength()
         setParameter()
         nejiNagasaIndex = 0
-        六角向き = Common.Enum六角向き.向き１
+        六角向き = Enum六角向き.向き１
     End Sub
 #End Region
 
@@ -361,7 +361,7 @@ Public Class BoltJA
         ' With orientation 1, the head is seen across the corners, with half-width E/2 and face
         ' edges at ±E/4. Otherwise it is seen across the flats, with half-width S/2 and one edge
         ' on the centre line.
-        If (六角向き = Common.Enum六角向き.向き１) Then
+        If (六角向き = Enum六角向き.向き１) Then
             '２面幅
             B1 = Me.taikakuE / 2.0            '対辺間隔:2面幅/2の2倍
             C = B1 / 2.0

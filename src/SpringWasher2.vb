@@ -66,7 +66,7 @@ Public Class SpringWasher2
         data = parameter(strSize)
 
         Dim screw_data As Double()
-        screw_data = SIZE(strSize)
+        screw_data = Common.SIZE(strSize)
 
         sizeStr = strSize
         If (data IsNot Nothing) Then

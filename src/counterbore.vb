@@ -22,7 +22,7 @@ Public Class CounterBore
 
 
     ''' <summary>
-    ''' getMinDepth and checkZaguriFukasa choose depth A or B from this field, while drawing chooses
+    ''' getMinDepth chooses depth A or B from this field, while checkZaguriFukasa and drawing choose
     ''' by Common.parameter.座グリ穴深さ.
     ''' </summary>
     Dim type As TypesCounterBore
@@ -207,13 +207,8 @@ Public Class CounterBore
         Dim rtn As Boolean = False
 
         'マックス値で板厚よりおおきい
-        Dim fukasa As Double
-
-        If type = TypesCounterBore.A Then
-            fukasa = zaguriFukasaA
-        Else
-            fukasa = zaguriFukasaB
-        End If
+        ' The depth checked is the one drawn, chosen by Common.parameter.座グリ穴深さ.
+        Dim fukasa As Double = getZagurifukasa()
 
         If fukasa < atsusa Then
             rtn = True
