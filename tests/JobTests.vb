@@ -96,8 +96,8 @@ Public Class JobTests
         s.addNutJA1(bolt)
         s.addNutJA3(bolt)
 
-        Dim ofsets As Double() = s.screwList.Select(Function(item) item.ofset).ToArray()
-        Assert.Equal(New Double() {0, 0, 0.7, 1.2, 1.7, 11.7, 14.1}, ofsets, New RoundedComparer())
+        Dim ofsets As Double() = s.screwList.Select(Function(item) Math.Round(item.ofset, 6)).ToArray()
+        Assert.Equal(New Double() {0, 0, 0.7, 1.2, 1.7, 11.7, 14.1}, ofsets)
         Assert.Equal(15.9, s.totalThickness, 6)
         ' The nuts are threaded from 11.7, so a 20 long bolt with its 12 thread reaches them.
         Assert.Equal(20.0, bolt.nejiNagasa)
@@ -267,17 +267,5 @@ Public Class JobTests
         Assert.Equal(x, p.X, 4)
         Assert.Equal(y, p.Y, 4)
     End Sub
-
-    Private Class RoundedComparer
-        Implements IEqualityComparer(Of Double)
-
-        Public Overloads Function Equals(ByVal a As Double, ByVal b As Double) As Boolean Implements IEqualityComparer(Of Double).Equals
-            Return Math.Abs(a - b) < 0.000001
-        End Function
-
-        Public Overloads Function GetHashCode(ByVal value As Double) As Integer Implements IEqualityComparer(Of Double).GetHashCode
-            Return 0
-        End Function
-    End Class
 
 End Class

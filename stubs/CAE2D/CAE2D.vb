@@ -139,15 +139,18 @@ Namespace CAE2D
     ' Base of the collections a Picture hands out; each adds to its owner's entities.
     Public Class PictureCollection
         Friend owner As Picture
+
+        Protected Function Keep(Of T)(ByVal entity As T) As T
+            owner.Entities.Add(entity)
+            Return entity
+        End Function
     End Class
 
     Public Class Lines
         Inherits PictureCollection
 
         Public Function Add(ByVal p1 As Point, ByVal p2 As Point) As Line
-            Dim ln As New Line(p1, p2)
-            owner.Entities.Add(ln)
-            Return ln
+            Return Keep(New Line(p1, p2))
         End Function
     End Class
 
@@ -156,9 +159,7 @@ Namespace CAE2D
 
         ' Without angles the arc is a full circle.
         Public Function Add(ByVal center As Point, ByVal r As Double, Optional ByVal startDeg As Double = 0, Optional ByVal endDeg As Double = 360) As Arc
-            Dim ar As New Arc(center, r, startDeg, endDeg)
-            owner.Entities.Add(ar)
-            Return ar
+            Return Keep(New Arc(center, r, startDeg, endDeg))
         End Function
     End Class
 
@@ -166,8 +167,7 @@ Namespace CAE2D
         Inherits PictureCollection
 
         Public Function Add(ByVal p As Point) As Point
-            owner.Entities.Add(p)
-            Return p
+            Return Keep(p)
         End Function
     End Class
 
@@ -175,9 +175,7 @@ Namespace CAE2D
         Inherits PictureCollection
 
         Public Function Add(ByVal elements As Object(), ByVal name As String) As Group
-            Dim g As New Group(elements, name)
-            owner.Entities.Add(g)
-            Return g
+            Return Keep(New Group(elements, name))
         End Function
     End Class
 
