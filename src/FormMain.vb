@@ -333,7 +333,7 @@ Public Class FormMain
             ComboBoxSize.Items.Add(size)
         Next
         ' sizeList must have at least one entry or this throws. Setting the index raises
-        ' ComboBoxSize_TextChanged, which applies the size through changeSize.
+        ' ComboBoxSize_SelectedIndexChanged, which applies the size through changeSize.
         ComboBoxSize.SelectedIndex = 0
     End Sub
 
@@ -421,7 +421,7 @@ Public Class FormMain
     Private Sub ComboBoxSize_Enter(sender As Object, e As EventArgs) Handles ComboBoxSize.Enter
         keepSizeIndex = ComboBoxSize.SelectedIndex
     End Sub
-    Private Sub ComboBoxSize_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxSize.TextChanged
+    Private Sub ComboBoxSize_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxSize.SelectedIndexChanged
         Dim 検索結果 As String = ""
         Dim chR As Boolean
         chR = screwSetData.changeSize(ComboBoxSize.Text, 検索結果)
@@ -431,8 +431,8 @@ Public Class FormMain
             MessageBox.Show("以下の要素にサイズの設定がありません。" & _
                             System.Environment.NewLine & _
                             検索結果, "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
-            ' Putting back the index saved on Enter raises TextChanged again, which re-applies the
-            ' previous size.
+            ' Putting back the index saved on Enter raises SelectedIndexChanged again, which
+            ' re-applies the previous size.
             ComboBoxSize.SelectedIndex = keepSizeIndex
         End If
 

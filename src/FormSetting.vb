@@ -19,9 +19,10 @@ Public Class FormSetting
         SetupComboBox(ComboBox細線)
 
         ' SelectedValue only matches once DataSource and ValueMember are set, so these lines must
-        ' run after SetupComboBox.
-        ComboBox太線.SelectedValue = Common.parameter.太線
-        ComboBox細線.SelectedValue = Common.parameter.細線
+        ' run after SetupComboBox. The LW column keeps its values as Integer, so the width is
+        ' given as Integer too.
+        ComboBox太線.SelectedValue = CInt(Common.parameter.太線)
+        ComboBox細線.SelectedValue = CInt(Common.parameter.細線)
     End Sub
 
     Private Sub SetupComboBox(ByVal cb As ComboBox)

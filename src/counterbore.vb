@@ -234,7 +234,7 @@ Public Class CounterBore
         ' walls from that depth to atsusa. For M8 with depth A on a 12 plate the walls sit at ±7.0
         ' down to 7.4, and the hole walls run from 7.4 to 12.
         Dim anaKei As Double = getAnaSize() / 2.0
-        Dim zaguriAnaKei As Double = zaguriAnakei / 2.0
+        Dim zaguriAnaKei As Double = Me.zaguriAnakei / 2.0
         Dim zaguriFukasa As Double = getZagurifukasa()
 
         Dim lt As CaeLineType

@@ -94,6 +94,23 @@ Public Class RuleTests
     End Sub
 
     <Fact>
+    Public Sub CounterBoreWallsAtHalfItsDiameterDownToTheChosenDepth()
+        Dim hole As New CounterBore()
+        hole.setAtusa(3)
+        Dim list As New List(Of Element)
+        hole.setDrawingList(list)
+        Dim wall As Line = CType(list(1), Line)
+        Assert.Equal(3.25, wall.StartPoint.px)
+        Assert.Equal(3.25, wall.EndPoint.px)
+        Assert.Equal(3.3, wall.EndPoint.py)
+
+        Common.parameter.座グリ穴深さ = Enum座グリ穴深さ.浅い
+        list.Clear()
+        hole.setDrawingList(list)
+        Assert.Equal(2.7, CType(list(1), Line).EndPoint.py)
+    End Sub
+
+    <Fact>
     Public Sub PlateDrawnDottedWhenChosen()
         Common.線種構成 = Enum線種構成.板部点線
         Dim s As New ScrewSet("図面1", "図象1")
