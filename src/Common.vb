@@ -93,12 +93,12 @@ Public Class Common
 
         If System.IO.File.Exists(XmlFilePath) Then
             Dim serializer As System.Xml.Serialization.XmlSerializer = New System.Xml.Serialization.XmlSerializer(GetType(ParameterClass))
-            Dim sr As System.IO.StreamReader = New System.IO.StreamReader(XmlFilePath, New System.Text.UTF8Encoding(False))
+            Using sr As System.IO.StreamReader = New System.IO.StreamReader(XmlFilePath, New System.Text.UTF8Encoding(False))
 
-            ' Deserialize returns Object, and this assignment relies on late binding to convert it
-            ' to ParameterClass.
-            parameter = serializer.Deserialize(sr)
-            sr.Close()
+                ' Deserialize returns Object, and this assignment relies on late binding to convert it
+                ' to ParameterClass.
+                parameter = serializer.Deserialize(sr)
+            End Using
         Else
             ' 初回起動時はXMLがないので用意する
             Dim serializer As System.Xml.Serialization.XmlSerializer = New System.Xml.Serialization.XmlSerializer(GetType(ParameterClass))

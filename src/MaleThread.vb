@@ -529,7 +529,7 @@ Public Class MaleThread
             Return bRet
         End If
         If nejiLHyoujyu <= kijyun Then
-            bRet = True
+            bRet = False
             Return bRet
         End If
         If nejiLHyoujyu <= nejiLZenneji Then

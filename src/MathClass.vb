@@ -121,7 +121,8 @@ Public Class MathClass
         c = d * (i - g) - e * (h - f)
         j = d * (h - f) + e * (i - g)
         ' If the line misses the circle the square root argument is negative, and if start equals
-        ' end l is zero; either case puts NaN or infinity into mp.
+        ' end l is zero; either case, like both roots behind the start point, puts the origin into
+        ' mp and returns False.
         k = Math.Sqrt((d * d + e * e) * b * b - c * c)
         l = d * d + e * e
         t1 = (j + k) / l
@@ -141,7 +142,7 @@ Public Class MathClass
         mp.px = r1x
         mp.py = r1y
 
-        Return True
+        Return (t1 >= 0 Or t2 >= 0)
     End Function
 
     ''' <summary>
@@ -301,8 +302,9 @@ Public Class MathClass
         marc.c.px = -arc.c.px
         marc.c.py = arc.c.py
         marc.r = arc.r
-        marc.srad = -arc.srad
-        marc.erad = -arc.erad
+        ' Mirroring reverses the direction, so the mirrored end angle starts the arc.
+        marc.srad = Math.PI - arc.erad
+        marc.erad = Math.PI - arc.srad
         Return marc
     End Function
 

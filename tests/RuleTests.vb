@@ -19,10 +19,35 @@ Public Class RuleTests
         ' Shorter than the current length: the longer candidate under it wins; 0 is no candidate.
         Assert.True(bolt.selectNejiTypeDown(14, 10, 12))
         Assert.False(bolt.selectNejiTypeDown(14, 10, 16))
-        ' Blind hole: the longest that fits its depth; if none fits, the shorter.
+        ' Blind hole: the longest that fits its depth, or the only one; if none fits, the shorter.
         Assert.True(bolt.selectNejiTypeTapBlind(20, 0, 20))
         Assert.False(bolt.selectNejiTypeTapBlind(20, 20, 16))
+        Assert.False(bolt.selectNejiTypeTapBlind(20, 20, 25))
         Assert.False(bolt.selectNejiTypeTapBlind(3, 25, 30))
+    End Sub
+
+    <Fact>
+    Public Sub CircleLineIntersectionAndArcMirror()
+        Dim circle As MathCircle
+        circle.r = 15.0
+        Dim line As MathLine
+        Dim p As MathPoint
+        line.SetPoint(10, 0, 10, 10)
+        Assert.True(MathClass.円と直線の交点(line, circle, p))
+        Assert.Equal(11.18, p.py, 2)
+        ' A line that misses the circle, or meets it only behind its start, finds nothing.
+        line.SetPoint(20, 0, 20, 10)
+        Assert.False(MathClass.円と直線の交点(line, circle, p))
+        line.SetPoint(0, 20, 0, 30)
+        Assert.False(MathClass.円と直線の交点(line, circle, p))
+
+        ' Mirrored across the Y axis, the quarter arc from 0 to π/2 runs from π/2 to π.
+        Dim arc As MathArc
+        arc.srad = 0
+        arc.erad = Math.PI / 2
+        Dim mirrored As MathArc = MathClass.円弧Y軸ミラー(arc)
+        Assert.Equal(Math.PI / 2, mirrored.srad, 6)
+        Assert.Equal(Math.PI, mirrored.erad, 6)
     End Sub
 
     <Fact>
