@@ -272,9 +272,9 @@ Public Class BoltJA
         If (vPara IsNot Nothing) Then
 
             '各部寸法
-            pich = vSize(0)                   '３Pich(mm)
-            screwSize = vSize(1)              '２寸法(mm)
-            taniKei = vSize(2)                '１単位系(mm)
+            pich = vSize(0)                   'ピッチ(mm)
+            screwSize = vSize(1)              '呼び径(mm)
+            taniKei = vSize(2)                '谷径(mm)
 
             atamaTakasa = vPara(0)
             nimenHabaS = vPara(1)

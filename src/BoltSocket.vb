@@ -137,19 +137,19 @@ Public Class BoltSocket
 
     Public Overrides Function setSize(ByVal strSize As String) As Boolean
         Dim TempPara() As Double
-        Dim temko() As Double
+        Dim sizeInfo() As Double
         Dim setok As Boolean
 
         setok = False
 
         TempPara = parameter(strSize)
-        temko = Common.SIZE.Item(strSize)
+        sizeInfo = Common.SIZE.Item(strSize)
         sizeStr = strSize
 
         If TempPara IsNot Nothing Then
-            pich = temko(0)
-            screwSize = temko(1)
-            taniKei = temko(2)
+            pich = sizeInfo(0)
+            screwSize = sizeInfo(1)
+            taniKei = sizeInfo(2)
 
             ' These indexes must follow the column order used in setParameter.
             atamaTakasa = TempPara(0)
@@ -206,8 +206,8 @@ Public Class BoltSocket
 
         ' These are the head radius and the radius inside the chamfer. For M8, 13 / 2 = 6.5 and
         ' 6.5 - 0.8 = 5.7.
-        Dim nyusuHangi As Double = atamaKei / 2
-        Dim HangiHosei As Double = nyusuHangi - atamaMentori
+        Dim atamaHankei As Double = atamaKei / 2
+        Dim HangiHosei As Double = atamaHankei - atamaMentori
         Dim sPich As Double
 
 
@@ -242,13 +242,13 @@ Public Class BoltSocket
         ' The head is drawn in negative y, starting from the seat at y = 0.
         list.Add(New Group)
 
-        list.Add(New Line(-nyusuHangi, 0, nyusuHangi, 0, CaeLineType.caeLineTypeContinuos, LineWidth.Solid)) '頭図の直線
+        list.Add(New Line(-atamaHankei, 0, atamaHankei, 0, CaeLineType.caeLineTypeContinuos, LineWidth.Solid)) '頭図の直線
         list.Add(New Line(-HangiHosei, -tempHeight, HangiHosei, -tempHeight, CaeLineType.caeLineTypeContinuos, LineWidth.Solid))
-        list.Add(New Line(-nyusuHangi, -LineHeight, nyusuHangi, -LineHeight, CaeLineType.caeLineTypeContinuos, LineWidth.Thin)) ''ネジ径外
-        list.Add(New Line(nyusuHangi, 0, nyusuHangi, -LineHeight, CaeLineType.caeLineTypeContinuos, LineWidth.Solid))
-        list.Add(New Line(-nyusuHangi, 0, -nyusuHangi, -LineHeight, CaeLineType.caeLineTypeContinuos, LineWidth.Solid))
-        list.Add(New Line(-HangiHosei, -tempHeight, -nyusuHangi, -LineHeight, CaeLineType.caeLineTypeContinuos, LineWidth.Solid))
-        list.Add(New Line(HangiHosei, -tempHeight, nyusuHangi, -LineHeight, CaeLineType.caeLineTypeContinuos, LineWidth.Solid))
+        list.Add(New Line(-atamaHankei, -LineHeight, atamaHankei, -LineHeight, CaeLineType.caeLineTypeContinuos, LineWidth.Thin)) ''ネジ径外
+        list.Add(New Line(atamaHankei, 0, atamaHankei, -LineHeight, CaeLineType.caeLineTypeContinuos, LineWidth.Solid))
+        list.Add(New Line(-atamaHankei, 0, -atamaHankei, -LineHeight, CaeLineType.caeLineTypeContinuos, LineWidth.Solid))
+        list.Add(New Line(-HangiHosei, -tempHeight, -atamaHankei, -LineHeight, CaeLineType.caeLineTypeContinuos, LineWidth.Solid))
+        list.Add(New Line(HangiHosei, -tempHeight, atamaHankei, -LineHeight, CaeLineType.caeLineTypeContinuos, LineWidth.Solid))
 
         ' The base shank lines must be added before GroupEnd so they join the same group as the
         ' head.

@@ -68,19 +68,19 @@ Public Class BoltTapBlind
     End Sub
 
     Public Overrides Function setSize(ByVal strSize As String) As Boolean
-        Dim temko() As Double
+        Dim sizeInfo() As Double
         Dim setok As Boolean
 
         setok = False
 
-        temko = Common.SIZE.Item(strSize)
+        sizeInfo = Common.SIZE.Item(strSize)
         sizeStr = strSize
 
 
-        If temko IsNot Nothing Then
-            pich = temko(0)
-            screwSize = temko(1)
-            naikei = temko(2)
+        If sizeInfo IsNot Nothing Then
+            pich = sizeInfo(0)
+            screwSize = sizeInfo(1)
+            naikei = sizeInfo(2)
 
             pich2 = pich * 2
             ' This is four pitches, so a pitch of 1.25 gives 5.
@@ -112,11 +112,11 @@ Public Class BoltTapBlind
 #End Region
 
     Public Overrides Sub setDrawingList(ByVal list As List(Of Element))
-        Dim rans As Double = naikei / 2
-        Dim Sraius As Double = screwSize / 2
+        Dim naikeiHalf As Double = naikei / 2
+        Dim screwSizeHalf As Double = screwSize / 2
         ' The drill point is a 120-degree cone, so its height is r times tan 30. A radius of 3
         ' gives about 1.73.
-        Dim Cradian As Double = rans * Math.Tan(Math.PI * 30 / 180) 'ボアカット(30度）
+        Dim kiriSakiTakasa As Double = naikeiHalf * Math.Tan(Math.PI * 30 / 180) 'ボアカット(30度）
         ' The drilled hole runs past the thread by Common.parameter.下穴深さピッチ数 pitches. A depth of
         ' 12, a pitch of 1.25 and a count of 3 give 15.75.
         Dim setHeight As Double = thickness + Common.parameter.下穴深さピッチ数 * pich
@@ -124,15 +124,15 @@ Public Class BoltTapBlind
         Dim FaceLine As LineWidth
         Dim FaceLine2 As LineWidth
 
-        Dim [CType] As CaeLineType
+        Dim lineType As CaeLineType
         ' In all-solid mode the drilled hole is thick and the thread thin. Otherwise every line is
         ' dotted and thin.
         If Common.線種構成 = Enum線種構成.全て実線 Then
-            [CType] = CaeLineType.caeLineTypeContinuos
+            lineType = CaeLineType.caeLineTypeContinuos
             FaceLine = LineWidth.Thin
             FaceLine2 = LineWidth.Solid
         Else
-            [CType] = CaeLineType.caeLineTypeDotted
+            lineType = CaeLineType.caeLineTypeDotted
             FaceLine = LineWidth.Thin
             FaceLine2 = LineWidth.Thin
         End If
@@ -142,14 +142,14 @@ Public Class BoltTapBlind
 
         ' These are the drill walls at the minor diameter, the bottom, and the cone to its tip.
         ' The thread lines at the nominal size stop at thickness.
-        list.Add(New Line(rans, 0, rans, setHeight, [CType], FaceLine2))
-        list.Add(New Line(-rans, 0, -rans, setHeight, [CType], FaceLine2))
-        list.Add(New Line(rans, setHeight, -rans, setHeight, [CType], FaceLine2))
-        list.Add(New Line(rans, setHeight, 0, setHeight + Cradian, [CType], FaceLine2))
-        list.Add(New Line(-rans, setHeight, 0, setHeight + Cradian, [CType], FaceLine2))
-        list.Add(New Line(Sraius, 0, Sraius, thickness, [CType], FaceLine))
-        list.Add(New Line(-Sraius, 0, -Sraius, thickness, [CType], FaceLine))
-        list.Add(New Line(Sraius, thickness, -Sraius, thickness, [CType], FaceLine))
+        list.Add(New Line(naikeiHalf, 0, naikeiHalf, setHeight, lineType, FaceLine2))
+        list.Add(New Line(-naikeiHalf, 0, -naikeiHalf, setHeight, lineType, FaceLine2))
+        list.Add(New Line(naikeiHalf, setHeight, -naikeiHalf, setHeight, lineType, FaceLine2))
+        list.Add(New Line(naikeiHalf, setHeight, 0, setHeight + kiriSakiTakasa, lineType, FaceLine2))
+        list.Add(New Line(-naikeiHalf, setHeight, 0, setHeight + kiriSakiTakasa, lineType, FaceLine2))
+        list.Add(New Line(screwSizeHalf, 0, screwSizeHalf, thickness, lineType, FaceLine))
+        list.Add(New Line(-screwSizeHalf, 0, -screwSizeHalf, thickness, lineType, FaceLine))
+        list.Add(New Line(screwSizeHalf, thickness, -screwSizeHalf, thickness, lineType, FaceLine))
         list.Add(New GroupEnd)
     End Sub
 

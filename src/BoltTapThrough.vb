@@ -109,14 +109,14 @@ Public Class BoltTapThrough
 
         ' Index 0 is the pitch, 1 the nominal diameter and 2 the minor diameter. When Nothing,
         ' sizeStr still changes but the old dimensions are kept and False is returned.
-        Dim parameterAna() As Double = Common.SIZE(strSize)
+        Dim sizeInfo() As Double = Common.SIZE(strSize)
 
         MyBase.sizeStr = strSize
 
-        If parameterAna IsNot Nothing Then
-            pich = parameterAna(0)
-            MyBase.screwSize = parameterAna(1)
-            naikei = parameterAna(2)
+        If sizeInfo IsNot Nothing Then
+            pich = sizeInfo(0)
+            MyBase.screwSize = sizeInfo(1)
+            naikei = sizeInfo(2)
 
             rtn = True
         End If

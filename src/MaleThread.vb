@@ -79,12 +79,12 @@ Public Class MaleThread
         zenNeji = True
         bashiThread = fullThread.Item(sizeStr)
         If bashiThread IsNot Nothing Then
-            Dim maxLength As Integer = fulllengthList.Count
-            Dim maxLength2 As Double = bashiThread(0)
-            Dim maxLength3 As Double = bashiThread(1)
-            For index = 0 To maxLength - 1
+            Dim lengthCount As Integer = fulllengthList.Count
+            Dim rangeMin As Double = bashiThread(0)
+            Dim rangeMax As Double = bashiThread(1)
+            For index = 0 To lengthCount - 1
                 length = CDbl(fulllengthList.Item(index))
-                If maxLength2 <= length And length <= maxLength3 Then
+                If rangeMin <= length And length <= rangeMax Then
                     settingNejibuNagasa(length)
                     Exit For
                 End If
@@ -136,13 +136,13 @@ Public Class MaleThread
         bashiNeji = Me.nominalDiameter.Item(sizeStr)
 
         If bashiNeji IsNot Nothing Then
-            Dim maxLength As Integer = Me.nominalDiameterlengthList.Count
-            Dim maxLength2 As Double = bashiNeji(0)
-            Dim maxLength3 As Double = bashiNeji(1)
-            For index = maxLength - 1 To 0 Step -1
+            Dim lengthCount As Integer = Me.nominalDiameterlengthList.Count
+            Dim rangeMin As Double = bashiNeji(0)
+            Dim rangeMax As Double = bashiNeji(1)
+            For index = lengthCount - 1 To 0 Step -1
                 length = CDbl(Me.nominalDiameterlengthList.Item(index))
 
-                If maxLength2 <= length And length <= maxLength3 Then
+                If rangeMin <= length And length <= rangeMax Then
 
                     nejibuNagasa = getNejibuNagasa(length)
 
@@ -178,13 +178,13 @@ Public Class MaleThread
         bashiNeji = Me.fullThread.Item(sizeStr)
 
         If bashiNeji IsNot Nothing Then
-            Dim maxLength As Integer = Me.fulllengthList.Count
-            Dim maxLength2 As Double = bashiNeji(0)
-            Dim maxLength3 As Double = bashiNeji(1)
-            For index As Integer = maxLength - 1 To 0 Step -1
+            Dim lengthCount As Integer = Me.fulllengthList.Count
+            Dim rangeMin As Double = bashiNeji(0)
+            Dim rangeMax As Double = bashiNeji(1)
+            For index As Integer = lengthCount - 1 To 0 Step -1
                 length = CDbl(fulllengthList.Item(index))
 
-                If maxLength2 <= length And length <= maxLength3 Then
+                If rangeMin <= length And length <= rangeMax Then
                     If kijyunInclude = False And length < kijyun Then
                         nejiLZenneji = length
                         Exit For
@@ -195,7 +195,7 @@ Public Class MaleThread
                         Exit For
                     End If
 
-                    If length = maxLength2 Then
+                    If length = rangeMin Then
                         nejiLZenneji = length
                         Exit For
                     End If
@@ -253,12 +253,12 @@ Public Class MaleThread
         bashiNeji = Me.nominalDiameter.Item(sizeStr)
 
         If bashiNeji IsNot Nothing Then
-            Dim maxLength As Integer = Me.nominalDiameterlengthList.Count
-            Dim maxLength2 As Double = bashiNeji(0)
-            Dim maxLength3 As Double = bashiNeji(1)
-            For index = 0 To maxLength - 1
+            Dim lengthCount As Integer = Me.nominalDiameterlengthList.Count
+            Dim rangeMin As Double = bashiNeji(0)
+            Dim rangeMax As Double = bashiNeji(1)
+            For index = 0 To lengthCount - 1
                 length = CDbl(nominalDiameterlengthList.Item(index))
-                If maxLength2 <= length And length <= maxLength3 Then
+                If rangeMin <= length And length <= rangeMax Then
                     'ねじの呼び径の長さ
                     nejibuNagasa = getNejibuNagasa(length)
                     If nejiStartPoint < 0 Or 0 <= nejiStartPoint And length - nejibuNagasa <= nejiStartPoint Then
@@ -347,12 +347,12 @@ Public Class MaleThread
         bashiNeji = Me.fullThread.Item(sizeStr)
 
         If bashiNeji IsNot Nothing Then
-            Dim maxLength As Integer = Me.fulllengthList.Count
-            Dim maxLength2 As Double = bashiNeji(0)
-            Dim maxLength3 As Double = bashiNeji(1)
-            For index = 0 To maxLength - 1
+            Dim lengthCount As Integer = Me.fulllengthList.Count
+            Dim rangeMin As Double = bashiNeji(0)
+            Dim rangeMax As Double = bashiNeji(1)
+            For index = 0 To lengthCount - 1
                 length = CDbl(fulllengthList.Item(index))
-                If maxLength2 <= length And length <= maxLength3 Then
+                If rangeMin <= length And length <= rangeMax Then
                     nejiLZenneji = length
                     If kijyun < length Then
                         Exit For

@@ -88,18 +88,18 @@ Public Class NutJA1 : Inherits InternalThread
     Public Overrides Function setSize(ByVal strSize As String) As Boolean
         '戻り値　エラー
         Dim result As Boolean = False
-        ' Both lookups run before the check below, so joint is read even for a size this nut's
-        ' table has no row for.
+        ' Both lookups run before the check below, so sizeInfo is read even for a size this
+        ' nut's table has no row for.
         Dim param() As Double = parameter.Item(strSize)
-        Dim joint() As Double = Common.SIZE.Item(strSize)
+        Dim sizeInfo() As Double = Common.SIZE.Item(strSize)
         'サイズ
         Me.sizeStr = strSize
         ' sizeStr has already changed here. When the size has no row, the method returns False and
         ' every dimension keeps its previous value.
         If param IsNot Nothing Then
             'ボルトの径
-            Me.screwSize = joint(1)
-            Me.taniKei = joint(2)
+            Me.screwSize = sizeInfo(1)
+            Me.taniKei = sizeInfo(2)
             '**************************************************
             Me.atamaTakasa = param(0)
             Me.nimenHabaS = param(1)

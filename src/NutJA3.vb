@@ -85,17 +85,17 @@ Public Class NutJA3 : Inherits InternalThread
         '戻り値　エラー
         Dim result As Boolean = False
         Dim param() As Double = parameter.Item(strSize)
-        ' Both lookups run before the check below, so joint is read even when the nut table has no
-        ' row.
-        Dim joint() As Double = Common.SIZE.Item(strSize)
+        ' Both lookups run before the check below, so sizeInfo is read even when the nut table has
+        ' no row.
+        Dim sizeInfo() As Double = Common.SIZE.Item(strSize)
         'サイズ
         Me.sizeStr = strSize
         ' sizeStr has already changed here. A missing row returns False and leaves the earlier
         ' dimensions in place.
         If param IsNot Nothing Then
             'ボルトの径
-            Me.screwSize = joint(1)
-            Me.taniKei = joint(2)
+            Me.screwSize = sizeInfo(1)
+            Me.taniKei = sizeInfo(2)
             '**************************************************
             Me.atamaTakasa = param(0)
             Me.nimenHabaS = param(1)

@@ -77,12 +77,12 @@ Public Class PlainWasherNormalA : Inherits InternalThread
         Dim param() As Double = parameter.Item(strSize)
         ' Both lookups run before the check below. sizeStr changes even when the size has no row,
         ' and then the method returns False with earlier dimensions kept.
-        Dim joint() As Double = Common.SIZE.Item(strSize)
+        Dim sizeInfo() As Double = Common.SIZE.Item(strSize)
         'サイズ
         Me.sizeStr = strSize
         If param IsNot Nothing Then
             'ボルトの径
-            Me.screwSize = joint(1)
+            Me.screwSize = sizeInfo(1)
             ' Only screwSize is taken from the shared size table; taniKei is not set here.
             Me.gaikeiD = param(0)
             Me.naikeiD = param(1)

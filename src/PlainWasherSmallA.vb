@@ -125,7 +125,7 @@ Public Class PlainWasherSmallA
         Dim e2 As Double
         Dim s2 As Double
         '分割数
-        Dim divisionDeg As Double = Math.PI / 12 * 4
+        Dim divisionRad As Double = Math.PI / 12 * 4
         Dim c As Double = minD / 2.0
 
         ' If minD is larger than the outer diameter, c / r exceeds 1 and Math.Acos returns NaN.
@@ -137,20 +137,20 @@ Public Class PlainWasherSmallA
 
         '外径
         Call list.Add(New Arc(0.0, 0.0, Me.gaikeiD / 2.0, s2, e2, CaeLineType.caeLineTypeContinuos, LineWidth.Solid))
-        s2 += divisionDeg
-        e2 += divisionDeg
+        s2 += divisionRad
+        e2 += divisionRad
         Call list.Add(New Arc(0.0, 0.0, Me.gaikeiD / 2.0, s2, e2, CaeLineType.caeLineTypeContinuos, LineWidth.Solid))
-        s2 += divisionDeg
-        e2 += divisionDeg
+        s2 += divisionRad
+        e2 += divisionRad
         Call list.Add(New Arc(0.0, 0.0, Me.gaikeiD / 2.0, s2, e2, CaeLineType.caeLineTypeContinuos, LineWidth.Solid))
-        s2 += divisionDeg
-        e2 += divisionDeg
+        s2 += divisionRad
+        e2 += divisionRad
         Call list.Add(New Arc(0.0, 0.0, Me.gaikeiD / 2.0, s2, e2, CaeLineType.caeLineTypeContinuos, LineWidth.Solid))
-        s2 += divisionDeg
-        e2 += divisionDeg
+        s2 += divisionRad
+        e2 += divisionRad
         Call list.Add(New Arc(0.0, 0.0, Me.gaikeiD / 2.0, s2, e2, CaeLineType.caeLineTypeContinuos, LineWidth.Solid))
-        s2 += divisionDeg
-        e2 += divisionDeg
+        s2 += divisionRad
+        e2 += divisionRad
         Call list.Add(New Arc(0.0, 0.0, Me.gaikeiD / 2.0, s2, e2, CaeLineType.caeLineTypeContinuos, LineWidth.Solid))
 
         Call list.Add(New GroupEnd)

@@ -10,7 +10,7 @@ Public Class Screw
     Protected sizeStr As String
     'サイズの値　M3なら3
     Protected screwSize As Double = 0
-    '単位系
+    '谷径
     Protected taniKei As Double = 0
     '上下図の倍率
     Protected bairitsu As Double = 0.0

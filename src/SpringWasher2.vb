@@ -133,31 +133,31 @@ Public Class SpringWasher2
         Dim R As Double = gaikeiD / 2
         Dim r1 As Double = minD / 2
 
-        Dim deg1, deg2, deg3 As Double
+        Dim rad1, rad2, rad3 As Double
 
         ' r1 must not exceed R, or Acos returns NaN. ScrewSet calls this only when minD is below
         ' this washer's diameter.
-        deg1 = -Math.Acos(r1 / R)
-        deg2 = Math.Acos(r1 / R)
-        deg3 = 60 / 180 * Math.PI
+        rad1 = -Math.Acos(r1 / R)
+        rad2 = Math.Acos(r1 / R)
+        rad3 = 60 / 180 * Math.PI
 
         list.Add(New Group())
-        list.Add(New Arc(0, 0, gaikeiD / 2, deg1, deg2, CaeLineType.caeLineTypeContinuos, LineWidth.Solid))
-        deg1 += deg3
-        deg2 += deg3
-        list.Add(New Arc(0, 0, gaikeiD / 2, deg1, deg2, CaeLineType.caeLineTypeContinuos, LineWidth.Solid))
-        deg1 += deg3
-        deg2 += deg3
-        list.Add(New Arc(0, 0, gaikeiD / 2, deg1, deg2, CaeLineType.caeLineTypeContinuos, LineWidth.Solid))
-        deg1 += deg3
-        deg2 += deg3
-        list.Add(New Arc(0, 0, gaikeiD / 2, deg1, deg2, CaeLineType.caeLineTypeContinuos, LineWidth.Solid))
-        deg1 += deg3
-        deg2 += deg3
-        list.Add(New Arc(0, 0, gaikeiD / 2, deg1, deg2, CaeLineType.caeLineTypeContinuos, LineWidth.Solid))
-        deg1 += deg3
-        deg2 += deg3
-        list.Add(New Arc(0, 0, gaikeiD / 2, deg1, deg2, CaeLineType.caeLineTypeContinuos, LineWidth.Solid))
+        list.Add(New Arc(0, 0, gaikeiD / 2, rad1, rad2, CaeLineType.caeLineTypeContinuos, LineWidth.Solid))
+        rad1 += rad3
+        rad2 += rad3
+        list.Add(New Arc(0, 0, gaikeiD / 2, rad1, rad2, CaeLineType.caeLineTypeContinuos, LineWidth.Solid))
+        rad1 += rad3
+        rad2 += rad3
+        list.Add(New Arc(0, 0, gaikeiD / 2, rad1, rad2, CaeLineType.caeLineTypeContinuos, LineWidth.Solid))
+        rad1 += rad3
+        rad2 += rad3
+        list.Add(New Arc(0, 0, gaikeiD / 2, rad1, rad2, CaeLineType.caeLineTypeContinuos, LineWidth.Solid))
+        rad1 += rad3
+        rad2 += rad3
+        list.Add(New Arc(0, 0, gaikeiD / 2, rad1, rad2, CaeLineType.caeLineTypeContinuos, LineWidth.Solid))
+        rad1 += rad3
+        rad2 += rad3
+        list.Add(New Arc(0, 0, gaikeiD / 2, rad1, rad2, CaeLineType.caeLineTypeContinuos, LineWidth.Solid))
 
         list.Add(New GroupEnd())
 

@@ -114,7 +114,7 @@ Public Class CounterBore
         Dim parameterAll() As Double = MyBase.parameter(strSize)
         ' Three clearance hole diameters, one per bolt-hole grade, chosen later by getAnaSize.
         Dim parameterAna() As Double = MyBase.parameterAna(strSize)
-        Dim parameterAna2() As Double = Common.SIZE(strSize)
+        Dim sizeInfo() As Double = Common.SIZE(strSize)
 
         MyBase.sizeStr = strSize
 
@@ -147,8 +147,8 @@ Public Class CounterBore
         '|└──────────────────┴────┴────┴──────┴──────┴───────┴────────┴────────┴──────┘|
         '+-----------------------------------------------------------------------------------------------------<<
 
-        If parameterAna2 IsNot Nothing Then
-            MyBase.screwSize = parameterAna2(1)
+        If sizeInfo IsNot Nothing Then
+            MyBase.screwSize = sizeInfo(1)
 
             '座グリ内径 座グリ穴深
             zaguriAnakei = parameterAll(1)

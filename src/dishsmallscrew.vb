@@ -163,16 +163,16 @@ Public Class DishSmallScrew
 
         Dim parameterAll() As Double = MyBase.parameter(strSize)
         ' strSize must also be known to Common.SIZE, because the guard tests only parameterAll.
-        Dim parameterAna() As Double = Common.SIZE(strSize)
+        Dim sizeInfo() As Double = Common.SIZE(strSize)
 
         MyBase.sizeStr = strSize
 
         If parameterAll IsNot Nothing Then
 
-            pich = parameterAna(0)
+            pich = sizeInfo(0)
 
-            MyBase.screwSize = parameterAna(1)
-            MyBase.taniKei = parameterAna(2)
+            MyBase.screwSize = sizeInfo(1)
+            MyBase.taniKei = sizeInfo(2)
             atamaKei = parameterAll(0)
             ' atamaC, set next, is the height where the 45° cone meets the head rim: the height
             ' minus the radial overhang. With head 6, height 1.75 and screwSize 3: 1.75 − 1.5 =
