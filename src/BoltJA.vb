@@ -341,21 +341,9 @@ Public Class BoltJA
         Dim h As Double = atamaTakasa               '数字がない
         '頭高さhのyスタート位置
         Dim kubiH As Double = h + zure   '数字がない
-        Dim kubiS As Double
-        '頭高さhのyエンド位置
-        Dim kubiE As Double
-        ' This local hides the member of the same name. It is (E − S)·tan 30°, about 1.52 for M10.
-        Dim taikakuE As Double = (Me.taikakuE - Me.nimenHabaS) * System.Math.Tan(30.0 * System.Math.PI / 180.0) '赤
-        Dim B As Double
         Dim B1 As Double
         Dim C As Double
 
-        '頭高さhのyエンド位置
-        kubiS = zure + taikakuE
-
-        kubiE = kubiH - taikakuE
-
-        B = (B1 - C) / 2 + C
         list.Add(New Group)
 
         ' With orientation 1, the head is seen across the corners, with half-width E/2 and face

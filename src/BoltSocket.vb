@@ -200,43 +200,17 @@ Public Class BoltSocket
     End Function
 
     Public Overrides Sub setDrawingList(ByVal list As List(Of Element))
-        Dim a As Double
-        Dim Sraius As Double
-        Dim Draius As Double
-
         ' These are the head radius and the radius inside the chamfer. For M8, 13 / 2 = 6.5 and
         ' 6.5 - 0.8 = 5.7.
         Dim atamaHankei As Double = atamaKei / 2
         Dim HangiHosei As Double = atamaHankei - atamaMentori
-        Dim sPich As Double
-
-
-        '//====ただし書き個所以外 ===========
-        Sraius = screwSize / 2
-        Draius = taniKei / 2
-        a = Sraius - Draius
 
         Dim tempHeight As Double = atamaTakasa
         Dim LineHeight As Double
-        Dim SdiameterHosei As Double
-
-        Dim nejinagasame As Double
-
-        Dim nejiLength As Double = nejiNagasa '2016/4/22
-
 
         ' The chamfer is as tall as it is wide, so the two corner lines below run at 45 degrees.
         ' For M8, 8 - 0.8 = 7.2.
         LineHeight = tempHeight - atamaMentori
-        SdiameterHosei = 0
-        nejinagasame = 0
-        If zenNeji = True Then
-            nejinagasame = pich3
-            sPich = 0
-        Else
-            nejinagasame = nejikaishiIchi
-            sPich = nejikaishiIchi - pich2
-        End If
 
 
         ' The head is drawn in negative y, starting from the seat at y = 0.

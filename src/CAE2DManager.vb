@@ -39,7 +39,6 @@ Public Class CAE2DManager
         Dim groups As CAE2D.Groups                  = Nothing
         Dim g As CAE2D.Group                        = Nothing
         Dim ep                                      = Nothing
-        Dim sleepCnt                                = 0
         Dim stopW                                   = New System.Diagnostics.Stopwatch()
 
         ' offsetを加味する

@@ -19,12 +19,10 @@ Public Class FormMain
     Private setIndex As Integer = 0
     Private beforeString As String
     Private keepSizeIndex As Integer
-    Private _名称textBoxs As TextBox
 
     Private Sub FormMain_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
         Dim cmds() As String
         Dim cmd As String
-        Dim mtomm As MathClass
         Dim img As System.Drawing.Bitmap = PictureBox1.Image
         img.MakeTransparent()
 
@@ -96,7 +94,6 @@ Public Class FormMain
             RadioButton側面.Checked = True
         End If
         要素ボタン設定()
-        mtomm = New MathClass()
 
         Me.Text = String.Format("ネジ作図 for CAE2D Ver.{0}", _
                                 System.Reflection.Assembly.GetExecutingAssembly().GetName().Version.ToString())
@@ -708,7 +705,6 @@ Public Class FormMain
 
     Private Sub 要素ボタン設定上面()
         Dim ネジ込み部分 As Screw
-        Dim サラ小ねじ As DishSmallScrew
         Dim 基準要素 As Screw
 
         基準要素 = screwSetData.screwList.First
@@ -750,7 +746,6 @@ Public Class FormMain
                 Exit For
             End If
         Next
-        サラ小ねじ = TryCast(screwSetData.screwList.First, DishSmallScrew)
         If (TypeOf (基準要素) Is DishSmallScrew) Then
             要素WSボタン全設定(False)
             要素Nutボタン全設定(False)

@@ -542,35 +542,28 @@ Public Class MaleThread
 
 
     Public Overrides Sub setDrawingList(ByVal list As List(Of Element))
-        Dim mentoriH, nejibuV As Double
-        Dim nejiRadius As Double
+        Dim nejibuV As Double
         Dim nejibuV2 As Double
         Dim tempSize() As Double
-        Dim reboundV As Double
         Dim ue, hidari, yoko, tate As Double
 
-        ' Common.SIZE supplies element 0 as the radius, 1 as the outer width and 2 as the inner
-        ' width. Outer lines sit at ±hidari and inner lines at ±ue, e.g. widths 6 and 4.9 give ±3
-        ' and ±2.45.
+        ' Common.SIZE supplies element 1 as the outer width and 2 as the inner width. Outer lines
+        ' sit at ±hidari and inner lines at ±ue, e.g. widths 6 and 4.9 give ±3 and ±2.45.
         tempSize = Common.SIZE.Item(sizeStr)
-        nejiRadius = tempSize(0)
         yoko = tempSize(1)
         tate = tempSize(2)
         hidari = yoko / 2
         ue = tate / 2
-        mentoriH = hidari - ue
         nejibuV = nejiNagasa
         ' For full thread the inner lines start at nejiPy1. For partial thread they start where
         ' the unthreaded part ends, e.g. nejiNagasa 20 and nejibuNagasa 12 give 8.
         If zenNeji Then
-            nejibuV2 = nejiRadius * 0
-            reboundV = 0.0
+            nejibuV2 = 0.0
             If nejibuV2 < nejiPy1 Then
                 nejibuV2 = nejiPy1
             End If
         Else
             nejibuV2 = nejiNagasa - nejibuNagasa
-            reboundV = nejibuV2 - nejiRadius * 2
         End If
 
         Dim lineType As CaeLineType

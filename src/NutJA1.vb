@@ -125,18 +125,12 @@ Public Class NutJA1 : Inherits InternalThread
     Public Overrides Sub setDrawingList(ByVal list As List(Of Element))
         ' Side view: the back face sits at ofset and the front face at ofset plus the nut
         ' thickness.
-        Dim l_oY1, l_oY2, l_oY3, l_oY4, l_oX, l_oX1 As Double
+        Dim l_oY1, l_oX, l_oX1 As Double
         Dim l_oOfset As Double = Me.ofset
         Dim l_atamaTakasa As Double = Me.atamaTakasa
 
         '表面線のＹ座標
         l_oY1 = l_atamaTakasa + l_oOfset
-        '側面開き幅
-        Dim l_sha As Double = (taikakuE - nimenHabaS) * Math.Tan(Math.PI / 6)
-        ' l_sha is (E - S) * tan 30°. For M10, (19.63 - 17) * 0.577 gives about 1.52.
-        l_oY2 = l_oOfset + l_sha
-        l_oY3 = l_oY1 - l_sha
-        l_oY4 = (l_oX - l_oX1) / 2 + l_oX1
 
         '図面要素をグループ化する
         list.Add(New Group())

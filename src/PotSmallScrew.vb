@@ -172,9 +172,6 @@ Public Class PotSmallScrew
         '頭の高さ
         Dim a As Double = Me.atamaTakasa
         Dim y2 As Double = a + c
-        Dim y1 As Double = 0.0
-
-        Dim r1 As Double = Me.rf1
 
         'R1の中心点
         c1.c.px = 0

@@ -288,7 +288,7 @@ Public Class ScrewSet
         If TypeOf firstItem Is MaleThread Then
             If plateItem IsNot Nothing Then
                 If plateItem.anaTomari Then
-                    Dim isSetting = firstItem.setLengthShort(totalThickness, nejiStartThickness)
+                    firstItem.setLengthShort(totalThickness, nejiStartThickness)
                 Else
                     'アナあきならMin値加算しない
                     firstItem.setLengthLongish(totalThickness, nejiStartThickness)
@@ -654,7 +654,6 @@ Public Class ScrewSet
     End Sub
 
     Public Function addDishSmallScrew(ByVal screwSize As String) As Screw
-        Dim rtFlg As Boolean = False
         Dim otherItem As DishSmallScrew
 
         otherItem = New DishSmallScrew()
@@ -745,7 +744,6 @@ Public Class ScrewSet
     End Function
 
     Public Function addNutJA1(ByVal screw As Screw) As Screw
-        Dim rtFlg As Boolean = False
         Dim otherItem As NutJA1
 
         otherItem = New NutJA1()
@@ -776,7 +774,6 @@ Public Class ScrewSet
     End Function
 
     Public Function addNutJA3(ByVal screw As Screw) As Screw
-        Dim rtFlg As Boolean = False
         Dim otherItem As NutJA3
         otherItem = New NutJA3()
         If screw IsNot Nothing Then

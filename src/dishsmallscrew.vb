@@ -319,9 +319,7 @@ Public Class DishSmallScrew
         Dim wparameter() As Double = Common.SIZE(sizeStr)
         Dim p As Double = wparameter(0)
         Dim p2 As Double = p * 2.0
-        Dim p3 As Double = p * 3.0
 
-        Dim a As Double
         Dim pm As Double
         Dim pc As Double
         Dim pn As Double
@@ -332,7 +330,6 @@ Public Class DishSmallScrew
         ' pn is the nominal radius and pm the minor radius.
         pn = pc / 2.0
         pm = pm / 2.0
-        a = pn - pm
 
 
         'JISの座標系
@@ -481,13 +478,10 @@ Public Class DishSmallScrew
         ' Each recess diagonal is crossHoleLength long, so each end sits half of it times cos 45°
         ' off both axes. With W 3.6 the ends are at ±1.273 on x and y.
         Dim len1 As Double = crossHoleLength / 2 * Math.Cos(Math.PI / 4)
-        Dim len2 As Double = len1
-        Dim len3 As Double = len1
-        Dim len4 As Double = len2
         list.Add(New Group)
         list.Add(New Arc(0.0, 0.0, atamaKei / 2.0, 0.0, 2 * Math.PI, CaeLineType.caeLineTypeContinuos, LineWidth.Solid))
-        list.Add(New Line(len1, len2, -len3, -len4, CaeLineType.caeLineTypeContinuos, LineWidth.Solid))
-        list.Add(New Line(-len1, len2, len3, -len4, CaeLineType.caeLineTypeContinuos, LineWidth.Solid))
+        list.Add(New Line(len1, len1, -len1, -len1, CaeLineType.caeLineTypeContinuos, LineWidth.Solid))
+        list.Add(New Line(-len1, len1, len1, -len1, CaeLineType.caeLineTypeContinuos, LineWidth.Solid))
         list.Add(New GroupEnd(True))
     End Sub
 
