@@ -75,13 +75,13 @@ Public Class MaleThread
         ' order, inside this size's range; Item throws if the size is missing from fullThread.
         Dim index As Integer
         Dim length As Double = 0.0
-        Dim bashiThread() As Double
+        Dim lengthRange() As Double
         zenNeji = True
-        bashiThread = fullThread.Item(sizeStr)
-        If bashiThread IsNot Nothing Then
+        lengthRange = fullThread.Item(sizeStr)
+        If lengthRange IsNot Nothing Then
             Dim lengthCount As Integer = fulllengthList.Count
-            Dim rangeMin As Double = bashiThread(0)
-            Dim rangeMax As Double = bashiThread(1)
+            Dim rangeMin As Double = lengthRange(0)
+            Dim rangeMax As Double = lengthRange(1)
             For index = 0 To lengthCount - 1
                 length = CDbl(fulllengthList.Item(index))
                 If rangeMin <= length And length <= rangeMax Then
@@ -131,14 +131,14 @@ Public Class MaleThread
     Public Overridable Function getShortLengthNominal(ByVal kijyun As Double, ByVal nejiStartPoint As Double, ByVal kijyunInclude As Boolean) As Double
         Dim length As Double = 0.0
         Dim nejibuNagasa As Double = 0.0
-        Dim bashiNejiResult As Double = 0
-        Dim bashiNeji() As Double
-        bashiNeji = Me.nominalDiameter.Item(sizeStr)
+        Dim resultLength As Double = 0
+        Dim lengthRange() As Double
+        lengthRange = Me.nominalDiameter.Item(sizeStr)
 
-        If bashiNeji IsNot Nothing Then
+        If lengthRange IsNot Nothing Then
             Dim lengthCount As Integer = Me.nominalDiameterlengthList.Count
-            Dim rangeMin As Double = bashiNeji(0)
-            Dim rangeMax As Double = bashiNeji(1)
+            Dim rangeMin As Double = lengthRange(0)
+            Dim rangeMax As Double = lengthRange(1)
             For index = lengthCount - 1 To 0 Step -1
                 length = CDbl(Me.nominalDiameterlengthList.Item(index))
 
@@ -148,22 +148,22 @@ Public Class MaleThread
 
                     ' And binds tighter than Or, so startPoint < 0 alone is enough.
                     If nejiStartPoint < 0 Or 0 <= nejiStartPoint And length - nejibuNagasa <= nejiStartPoint Then
-                        bashiNejiResult = length
+                        resultLength = length
                     End If
 
-                    If 0 < bashiNejiResult Then
-                        If kijyunInclude = False And bashiNejiResult < kijyun Then
+                    If 0 < resultLength Then
+                        If kijyunInclude = False And resultLength < kijyun Then
                             Exit For
                         End If
 
-                        If kijyunInclude = True And bashiNejiResult <= kijyun Then
+                        If kijyunInclude = True And resultLength <= kijyun Then
                             Exit For
                         End If
                     End If
                 End If
             Next
         End If
-        Return bashiNejiResult
+        Return resultLength
     End Function
 
     ''' <summary>
@@ -174,13 +174,13 @@ Public Class MaleThread
     Public Overridable Function getShortLengthFull(ByVal kijyun As Double, ByVal kijyunInclude As Boolean) As Double
         Dim length As Double = 0.0
         Dim nejiLZenneji As Double = 0.0
-        Dim bashiNeji() As Double
-        bashiNeji = Me.fullThread.Item(sizeStr)
+        Dim lengthRange() As Double
+        lengthRange = Me.fullThread.Item(sizeStr)
 
-        If bashiNeji IsNot Nothing Then
+        If lengthRange IsNot Nothing Then
             Dim lengthCount As Integer = Me.fulllengthList.Count
-            Dim rangeMin As Double = bashiNeji(0)
-            Dim rangeMax As Double = bashiNeji(1)
+            Dim rangeMin As Double = lengthRange(0)
+            Dim rangeMax As Double = lengthRange(1)
             For index As Integer = lengthCount - 1 To 0 Step -1
                 length = CDbl(fulllengthList.Item(index))
 
@@ -248,32 +248,32 @@ Public Class MaleThread
     Public Overridable Function getLongLengthNominal(ByVal kijyun As Double, ByVal nejiStartPoint As Double) As Double
         Dim length As Double = 0.0
         Dim nejibuNagasa As Double = 0.0
-        Dim bashiNejiResult As Double = 0
-        Dim bashiNeji() As Double
-        bashiNeji = Me.nominalDiameter.Item(sizeStr)
+        Dim resultLength As Double = 0
+        Dim lengthRange() As Double
+        lengthRange = Me.nominalDiameter.Item(sizeStr)
 
-        If bashiNeji IsNot Nothing Then
+        If lengthRange IsNot Nothing Then
             Dim lengthCount As Integer = Me.nominalDiameterlengthList.Count
-            Dim rangeMin As Double = bashiNeji(0)
-            Dim rangeMax As Double = bashiNeji(1)
+            Dim rangeMin As Double = lengthRange(0)
+            Dim rangeMax As Double = lengthRange(1)
             For index = 0 To lengthCount - 1
                 length = CDbl(nominalDiameterlengthList.Item(index))
                 If rangeMin <= length And length <= rangeMax Then
                     'ねじの呼び径の長さ
                     nejibuNagasa = getNejibuNagasa(length)
                     If nejiStartPoint < 0 Or 0 <= nejiStartPoint And length - nejibuNagasa <= nejiStartPoint Then
-                        bashiNejiResult = length
+                        resultLength = length
                     End If
-                    ' bashiNejiResult keeps earlier qualifiers, so this test also runs for lengths
+                    ' resultLength keeps earlier qualifiers, so this test also runs for lengths
                     ' that did not qualify. Those earlier values are never above kijyun, so they
                     ' cause no early exit.
-                    If kijyun < bashiNejiResult Then
+                    If kijyun < resultLength Then
                         Exit For
                     End If
                 End If
             Next
         End If
-        Return bashiNejiResult
+        Return resultLength
     End Function
     ''' <summary>
     ''' Returns the smaller of the two range minimums (element 0). Item throws for a size missing
@@ -283,20 +283,20 @@ Public Class MaleThread
         Dim length As Double = 0.0
         Dim nejiLHyoujyu As Double = 0.0
         Dim nejiLZenneji As Double = 0.0
-        Dim bashiArr() As Double
+        Dim lengthRange() As Double
         'ねじの呼び径
-        bashiArr = Me.nominalDiameter.Item(sizeStr)
+        lengthRange = Me.nominalDiameter.Item(sizeStr)
 
-        If bashiArr IsNot Nothing Then
+        If lengthRange IsNot Nothing Then
 
-            nejiLHyoujyu = bashiArr(0)
+            nejiLHyoujyu = lengthRange(0)
         End If
         'おねじの全ねじ部分呼び径
-        bashiArr = Me.fullThread.Item(sizeStr)
+        lengthRange = Me.fullThread.Item(sizeStr)
 
-        If bashiArr IsNot Nothing Then
+        If lengthRange IsNot Nothing Then
 
-            nejiLZenneji = bashiArr(0)
+            nejiLZenneji = lengthRange(0)
         End If
 
         If nejiLZenneji < nejiLHyoujyu Then
@@ -313,20 +313,20 @@ Public Class MaleThread
         Dim length As Double = 0.0
         Dim nejiLHyoujyu As Double = 0.0
         Dim nejiLZenneji As Double = 0.0
-        Dim bashiArr() As Double
+        Dim lengthRange() As Double
         'ねじの呼び径
-        bashiArr = Me.nominalDiameter.Item(sizeStr)
+        lengthRange = Me.nominalDiameter.Item(sizeStr)
 
-        If bashiArr IsNot Nothing Then
+        If lengthRange IsNot Nothing Then
 
-            nejiLHyoujyu = bashiArr(0)
+            nejiLHyoujyu = lengthRange(0)
         End If
         'おねじの全ねじ部分呼び径
-        bashiArr = Me.fullThread.Item(sizeStr)
+        lengthRange = Me.fullThread.Item(sizeStr)
 
-        If bashiArr IsNot Nothing Then
+        If lengthRange IsNot Nothing Then
 
-            nejiLZenneji = bashiArr(0)
+            nejiLZenneji = lengthRange(0)
         End If
 
         If nejiLHyoujyu < nejiLZenneji Then
@@ -343,13 +343,13 @@ Public Class MaleThread
     Public Overridable Function getLongLengthFull(ByVal kijyun As Double) As Double
         Dim length As Double = 0.0
         Dim nejiLZenneji As Double = 0.0
-        Dim bashiNeji() As Double
-        bashiNeji = Me.fullThread.Item(sizeStr)
+        Dim lengthRange() As Double
+        lengthRange = Me.fullThread.Item(sizeStr)
 
-        If bashiNeji IsNot Nothing Then
+        If lengthRange IsNot Nothing Then
             Dim lengthCount As Integer = Me.fulllengthList.Count
-            Dim rangeMin As Double = bashiNeji(0)
-            Dim rangeMax As Double = bashiNeji(1)
+            Dim rangeMin As Double = lengthRange(0)
+            Dim rangeMax As Double = lengthRange(1)
             For index = 0 To lengthCount - 1
                 length = CDbl(fulllengthList.Item(index))
                 If rangeMin <= length And length <= rangeMax Then
